@@ -384,6 +384,7 @@ Partial Public Class Form1
                 ' This runs before ME_TEXT is built in Form1_Load, so the trial suffix carries
                 ' into the progress title.
                 Me.Text = Me.Text & " 【試用版】"
+                AddKKType()
             End If
             ' Saved whether or not the key passed.
             My.Settings.Save()
@@ -512,6 +513,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+        ' Lays Panel1 out again now that the form has been scaled to its font.
+        Me.OnResize(EventArgs.Empty)
         Button1.Focus()
     End Sub
 

@@ -497,4 +497,77 @@ REDO:
             DebugUtil.CatchException(ex)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Posts the item at currentIndex on the add-entry page now in WebBrowser1, handing the page's
+    ''' MSHTML document to DoNext3a_2 as DoNext4 hands its document to DoNext4_2.
+    ''' </summary>
+    Private Sub DoNext3a()
+        If (Me.Button1.Enabled) Then
+            Return
+        End If
+        If (Me.isClose) Then
+            Return
+        End If
+        DoNext3a_2(CType(Me.WebBrowser1.Document.DomDocument, mshtml.HTMLDocument))
+    End Sub
+
+    ''' <summary>
+    ''' Writes the title into the first input whose name holds "title" and the body into the first
+    ''' textarea, submits that textarea's form, records the link and moves the counters on. The page
+    ''' reached after a post, a page without a textarea or no item left goes to DoNext2 instead.
+    ''' </summary>
+    Private Sub DoNext3a_2(ByVal mshtmlDoc As mshtml.HTMLDocument)
+        Try
+            If (Me.Button1.Enabled) Then
+                Return
+            End If
+            If (Me.isClose) Then
+                Return
+            End If
+            Dim textArea As mshtml.HTMLTextAreaElement = mshtmlDoc.getElementsByTagName("textarea").item(, 0)
+            If (Me.isSubmitted OrElse textArea Is Nothing OrElse Me.currentIndex < 0 OrElse Me.titleList.Count <= Me.currentIndex) Then
+                Me.DoNext2()
+                Return
+            End If
+
+            Dim index As Integer = CInt(Me.currentIndex)
+            Dim title As String = CStr(Me.titleList(index))
+            Dim url As String = CStr(Me.urlList(index)).Trim()
+            Dim body As String
+            If (CType(Me.rssTypeList(index), RSS_TYPE) = RSS_TYPE.NIKOVIDEO) Then
+                body = CStr(Me.descList(index))
+            Else
+                body = ValidationUtil.GetQuoteWordsBase(CStr(Me.descList(index)), url)
+            End If
+            Select Case Me.blogTarget
+                Case BLOG_TARGET_TYPE.S001_Mixi, BLOG_TARGET_TYPE.S002_GREE, BLOG_TARGET_TYPE.S003_Sexi, BLOG_TARGET_TYPE.S004_Sexii, BLOG_TARGET_TYPE.S005_PP
+                    body = Me.ReplaceHtmlTag(body)
+                Case BLOG_TARGET_TYPE.T012_Excite
+                    body = Me.ReplaceHtmlTagForExcite(body)
+                Case Else
+                    body = Me.ReplaceHtmlURL(body)
+            End Select
+
+            For Each input As mshtml.HTMLInputElement In mshtmlDoc.getElementsByTagName("input")
+                If (input.name IsNot Nothing AndAlso input.name.Contains("title")) Then
+                    Application.DoEvents()
+                    input.value = title
+                    Exit For
+                End If
+            Next
+            Application.DoEvents()
+            textArea.value = body
+            textArea.form.submit()
+
+            Me.updatedUrlList = Me.updatedUrlList & url & ControlChars.CrLf
+            Me.currentIndex += 1
+            Me.addedNewsItemCount += 1
+            Me.addedSiyouNewsItemCount += 1
+            Me.isSubmitted = True
+            Me.DoNext2()
+        Catch ex As Exception
+            DebugUtil.CatchException(ex)
+        End Try
+    End Sub
 End Class
