@@ -155,7 +155,7 @@ Public Class Form6
                 ' sits one place higher. For example, moving B in A,B,C gives B',A,B,C and then
                 ' B',A,C.
                 Me.LoginDataTable.Rows.InsertAt(drNew, row.Index - 1)
-                Me.DataGridView1.Rows(row.Index - 2).Selected = True
+                Me.DataGridView1.Rows(Me.LoginDataTable.Rows.IndexOf(drNew)).Selected = True
                 Me.LoginDataTable.Rows.Remove(dr)
             End If
         Catch ex As Exception

@@ -73,6 +73,7 @@ Public Class DialogCloser
     Private ReadOnly action As Action(Of Form)
     Private ReadOnly grace As TimeSpan
     Private ReadOnly firstSeen As New Dictionary(Of Form, DateTime)
+    Private ReadOnly busy As New HashSet(Of Form)
     Private WithEvents timer As New Timer() With {.Interval = 100}
 
     ''' <param name="graceSeconds">how long a dialog may stay open before it is closed</param>
@@ -84,15 +85,20 @@ Public Class DialogCloser
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Modal AndAlso f.Visible Then
+            If f.Modal AndAlso f.Visible AndAlso Not Me.busy.Contains(f) Then
                 If Not Me.firstSeen.ContainsKey(f) Then Me.firstSeen(f) = DateTime.Now
                 If DateTime.Now - Me.firstSeen(f) < Me.grace Then Continue For
                 Me.firstSeen.Remove(f)
                 ' Mono's message box draws its text, which it keeps in msgbox_text.
                 Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Me.Seen.Add(f.GetType().Name & ":" & f.Text & ":" & If(text IsNot Nothing, text.GetValue(f), String.Join("|", f.Controls.Cast(Of Control)().Select(Function(c) c.Text))))
-                If action IsNot Nothing Then action(f)
-                If f.Visible Then f.Close()
+                ' Answered outside this tick, so that a dialog the answer opens is closed too.
+                Me.busy.Add(f)
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                    If action IsNot Nothing Then action(f)
+                                                    If f.Visible Then f.Close()
+                                                    Me.busy.Remove(f)
+                                                End Sub))
             End If
         Next
     End Sub
