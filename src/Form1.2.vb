@@ -181,6 +181,8 @@ Partial Public Class Form1
                                                             End If
                                                         Catch ex As Exception
                                                         End Try
+                                                    Case Else
+                                                        desc = xn.InnerText
                                                 End Select
                                                 ' This check applies to whatever desc holds for
                                                 ' every feed type, including the single space set
