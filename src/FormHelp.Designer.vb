@@ -37,7 +37,7 @@ Partial Class FormHelp
         Me.TextBox1.ReadOnly = True
         Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.TextBox1.Size = New System.Drawing.Size(456, 300)
-        Me.TextBox1.TabIndex = 0
+        Me.TextBox1.TabIndex = 1
         Me.TextBox1.Text = "【ボタン】" & vbCrLf & _
             "実行/再開 : RSSを読み込み、有効なブログに新しい記事を順に投稿します。" & vbCrLf & _
             "一時中止 : 処理を止めます。実行/再開で続きから再開します。" & vbCrLf & _
@@ -59,7 +59,7 @@ Partial Class FormHelp
         Me.Button1.Location = New System.Drawing.Point(393, 318)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 1
+        Me.Button1.TabIndex = 0
         Me.Button1.Text = "閉じる"
         Me.Button1.UseVisualStyleBackColor = True
         '
