@@ -58,6 +58,8 @@ Public Class LicenceTests
 
     <Fact>
     Public Sub TrialWaitClosesByItselfAfterTenSeconds()
+        ' Another test may have closed the shared dialog before its timer fired: start anew.
+        BlogAutoUpdateToolForMovie.My.MyProject.Forms.FormLicenseSleep.Dispose()
         Using closer As New DialogCloser(graceSeconds:=15), f As Form1 = NewForm1()
             Dim watch As Stopwatch = Stopwatch.StartNew()
             CallPrivate(f, "Ninsyou3")
