@@ -88,6 +88,10 @@ Public Class Form6
             ' Marks the decrypted values as the original state, so the decryption itself does not
             ' count as a pending change.
             Me.LoginDataSet.AcceptChanges()
+            ' Makes the grid's new row again after the rows read, as Mono's grid takes the last
+            ' row read for its new row.
+            Me.DataGridView1.AllowUserToAddRows = False
+            Me.DataGridView1.AllowUserToAddRows = True
 
             'ブログタイプ（列）選択肢
             With DataTable1

@@ -65,6 +65,10 @@ Public Class Form7
             Catch ex As Exception
                 DebugUtil.CatchException(ex)
             End Try
+            ' Makes the grid's new row again after the rows read, as Mono's grid takes the last
+            ' row read for its new row.
+            DataGridView1.AllowUserToAddRows = False
+            DataGridView1.AllowUserToAddRows = True
 
         Catch ex As Exception
             DebugUtil.CatchException(ex)

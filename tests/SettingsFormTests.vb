@@ -32,7 +32,7 @@ Public Class SettingsFormTests
             "</LoginDataList>")
         Using dialog As New Form6()
             dialog.Show()
-            Assert.Equal("pwA", dialog.DataGridView1.Rows(0).Cells(3).Value)
+            Assert.Equal({"pwA", "pwB"}, {dialog.DataGridView1.Rows(0).Cells(3).Value, dialog.DataGridView1.Rows(1).Cells(3).Value})
             dialog.DataGridView1.Rows(1).Cells(2).Selected = True
             dialog.上へToolStripMenuItem.PerformClick()
             dialog.Button1.PerformClick()
@@ -53,7 +53,7 @@ Public Class SettingsFormTests
             "</RssDataList>")
         Using dialog As New Form7()
             dialog.Show()
-            Assert.Equal("http://gdata.youtube.com/feeds/b.xml", dialog.RssDataTable.Rows(1)("RssUrl"))
+            Assert.Equal("http://gdata.youtube.com/feeds/b.xml", dialog.DataGridView1.Rows(1).Cells(2).Value)
             dialog.btnUnselect.PerformClick()
             dialog.Button1.PerformClick()
         End Using
