@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Text
 Imports System.Security.Cryptography
 
@@ -12,7 +11,8 @@ Friend Class EncryptUtil
     Friend Shared Function EncryptString(ByVal str As String, ByVal key As String) As String
         Using des As New DESCryptoServiceProvider()
             Dim bytesIn As Byte() = Encoding.UTF8.GetBytes(str)
-            Using transform As ICryptoTransform = des.CreateEncryptor(FoldKey(key), FoldKey(key))
+            Dim bytesKey As Byte() = FoldKey(key)
+            Using transform As ICryptoTransform = des.CreateEncryptor(bytesKey, bytesKey)
                 Return Convert.ToBase64String(transform.TransformFinalBlock(bytesIn, 0, bytesIn.Length))
             End Using
         End Using
@@ -25,7 +25,8 @@ Friend Class EncryptUtil
         Try
             Using des As New DESCryptoServiceProvider()
                 Dim bytesIn As Byte() = Convert.FromBase64String(str)
-                Using transform As ICryptoTransform = des.CreateDecryptor(FoldKey(key), FoldKey(key))
+                Dim bytesKey As Byte() = FoldKey(key)
+                Using transform As ICryptoTransform = des.CreateDecryptor(bytesKey, bytesKey)
                     Return Encoding.UTF8.GetString(transform.TransformFinalBlock(bytesIn, 0, bytesIn.Length))
                 End Using
             End Using

@@ -503,12 +503,6 @@ REDO:
     ''' MSHTML document to DoNext3a_2 as DoNext4 hands its document to DoNext4_2.
     ''' </summary>
     Private Sub DoNext3a()
-        If (Me.Button1.Enabled) Then
-            Return
-        End If
-        If (Me.isClose) Then
-            Return
-        End If
         DoNext3a_2(CType(Me.WebBrowser1.Document.DomDocument, mshtml.HTMLDocument))
     End Sub
 

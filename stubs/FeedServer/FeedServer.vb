@@ -51,8 +51,8 @@ Public Module FeedServer
                 body = File.ReadAllBytes(fileName)
             End If
         End If
-        Console.WriteLine(requestLine & If(body Is Nothing, " 404", " 200"))
         Dim status As String = If(body Is Nothing, "404 Not Found", "200 OK")
+        Console.WriteLine(requestLine & " " & status)
         If body Is Nothing Then body = Encoding.ASCII.GetBytes("Not Found")
         Dim head As Byte() = Encoding.ASCII.GetBytes("HTTP/1.1 " & status & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
         stream.Write(head, 0, head.Length)
