@@ -133,6 +133,19 @@ Public Class RunTests
     End Sub
 
     <Fact>
+    Public Sub PostKeepsQuoteWordsAndLinkAfterSettingsAreSavedAndReadBack()
+        Settings.quoteLines = 1
+        Settings.Save()
+        Settings.Reload()
+        Using f As Form1 = PostingForm1(BLOG_TARGET_TYPE.T001_Ameba)
+            Dim title, body, form As TestElement
+            CallPrivate(f, "DoNext3a_2", EntryPage(title, body, form))
+            Assert.Matches("アクション|最新作", CStr(body.value))
+            Assert.Contains("<a href=""http://news.example/1"" target=""_blank"">http://news.example/1</a>", CStr(body.value))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PageWithoutTextareaPostsNothing()
         Using f As Form1 = PostingForm1(BLOG_TARGET_TYPE.T001_Ameba)
             Dim form As New TestElement("form")
