@@ -138,9 +138,27 @@ Public Class Form6
         DebugUtil.CatchException(e.Exception)
     End Sub
 
+    ''' <summary>
+    ''' A format string has no effect on text, so the password column shows its cell style's
+    ''' format, the mask, in place of the password; the cell being edited keeps the password.
+    ''' </summary>
+    Private Sub DataGridView1_CellFormatting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DataGridView1.CellFormatting
+        Try
+            If e.ColumnIndex = Me.colLoginPassword.Index AndAlso Not String.IsNullOrEmpty(TryCast(e.Value, String)) _
+              AndAlso Not (Me.DataGridView1.IsCurrentCellInEditMode AndAlso Me.DataGridView1.CurrentCellAddress = New Point(e.ColumnIndex, e.RowIndex)) Then
+                e.Value = e.CellStyle.Format
+                e.FormattingApplied = True
+            End If
+        Catch ex As Exception
+            DebugUtil.CatchException(ex)
+        End Try
+    End Sub
+
     Private Sub 上へToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 上へToolStripMenuItem.Click
         Try
             If Me.DataGridView1.SelectedCells IsNot Nothing AndAlso Me.DataGridView1.SelectedCells.Count > 0 Then
+                ' A cell still being edited is committed first, so its text stays with its own row.
+                Me.DataGridView1.EndEdit()
                 Dim row As DataGridViewRow = Me.DataGridView1.Rows(Me.DataGridView1.SelectedCells(0).RowIndex())
 
                 ' The first row has nowhere to move up to.
@@ -148,7 +166,10 @@ Public Class Form6
                     Exit Sub
                 End If
 
-                Dim dr As DataRow = Me.LoginDataTable.Rows(row.Index)
+                ' Rows are taken from the grid rows, since a deleted row stays in the table and
+                ' moves the table's indexes away from the grid's.
+                Dim index As Integer = row.Index
+                Dim dr As DataRow = CType(row.DataBoundItem, DataRowView).Row
                 Dim drNew As DataRow = Me.LoginDataTable.NewRow()
 
                 ' Copies all four columns: Enabled, BlogType, LoginID and LoginPassword.
@@ -158,8 +179,8 @@ Public Class Form6
                 ' The copy goes in front of the previous row, and once the original is removed it
                 ' sits one place higher. For example, moving B in A,B,C gives B',A,B,C and then
                 ' B',A,C.
-                Me.LoginDataTable.Rows.InsertAt(drNew, row.Index - 1)
-                Me.DataGridView1.Rows(Me.LoginDataTable.Rows.IndexOf(drNew)).Selected = True
+                Me.LoginDataTable.Rows.InsertAt(drNew, Me.LoginDataTable.Rows.IndexOf(CType(Me.DataGridView1.Rows(index - 1).DataBoundItem, DataRowView).Row))
+                Me.DataGridView1.Rows(index - 1).Selected = True
                 Me.LoginDataTable.Rows.Remove(dr)
             End If
         Catch ex As Exception
@@ -170,6 +191,8 @@ Public Class Form6
     Private Sub 下へToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 下へToolStripMenuItem.Click
         Try
             If Me.DataGridView1.SelectedCells IsNot Nothing AndAlso Me.DataGridView1.SelectedCells.Count > 0 Then
+                ' A cell still being edited is committed first, so its text stays with its own row.
+                Me.DataGridView1.EndEdit()
                 Dim row As DataGridViewRow = Me.DataGridView1.Rows(Me.DataGridView1.SelectedCells(0).RowIndex())
 
                 ' The selection is already on the last grid row, so there is nothing below it to
@@ -178,17 +201,16 @@ Public Class Form6
                     Exit Sub
                 End If
 
-                Dim dr As DataRow = Me.LoginDataTable.Rows(row.Index)
+                Dim dr As DataRow = CType(row.DataBoundItem, DataRowView).Row
                 Dim drNew As DataRow = Me.LoginDataTable.NewRow()
 
                 For i As Integer = 0 To 3
                     drNew(i) = dr(i)
                 Next
 
-                ' The original still occupies its index, so +2 puts the copy after the next row.
-                ' For example, moving B at 1 in A,B,C inserts at 3 to give A,B,C,B', and removing
-                ' B leaves A,C,B'.
-                Me.LoginDataTable.Rows.InsertAt(drNew, row.Index + 2)
+                ' The copy goes after the next row's DataRow, and the selection two grid rows down.
+                ' For example, moving B at 1 in A,B,C gives A,B,C,B', and removing B leaves A,C,B'.
+                Me.LoginDataTable.Rows.InsertAt(drNew, Me.LoginDataTable.Rows.IndexOf(CType(Me.DataGridView1.Rows(row.Index + 1).DataBoundItem, DataRowView).Row) + 1)
                 Me.DataGridView1.Rows(row.Index + 2).Selected = True
                 Me.LoginDataTable.Rows.Remove(dr)
             End If

@@ -89,6 +89,8 @@ Public Class Form7
         Try
             ' グリッドに選択セルがある場合
             If DataGridView1.SelectedCells IsNot Nothing AndAlso DataGridView1.SelectedCells.Count > 0 Then
+                ' 編集中のセルは先に確定し、その値を元の行に残す
+                DataGridView1.EndEdit()
                 ' 選択された行のオブジェクトを取得する
                 Dim selectRow As DataGridViewRow = DataGridView1.Rows(DataGridView1.SelectedCells(0).RowIndex)
 
@@ -98,7 +100,7 @@ Public Class Form7
                 End If
 
                 ' 移動する行の元となるオブジェクトを取得する
-                Dim oldRow As DataRow = RssDataTable.Rows(selectRow.Index)
+                Dim oldRow As DataRow = CType(selectRow.DataBoundItem, DataRowView).Row
 
                 ' 新しく追加する行のオブジェクトを生成する
                 Dim newRow As DataRow = RssDataTable.NewRow
@@ -111,8 +113,8 @@ Public Class Form7
                 Next
 
 
-                ' RssDataTable に、取得した選択行オブジェクトに対して -1 した位置に新しい行を挿入する
-                RssDataTable.Rows.InsertAt(newRow, selectRow.Index - 1)
+                ' RssDataTable に、選択行の一つ上のグリッド行が持つ DataRow の位置に新しい行を挿入する
+                RssDataTable.Rows.InsertAt(newRow, RssDataTable.Rows.IndexOf(CType(DataGridView1.Rows(selectRow.Index - 1).DataBoundItem, DataRowView).Row))
                 DataGridView1.Rows(selectRow.Index - 1).Selected = True
 
                 ' 元の行を削除する
@@ -127,6 +129,8 @@ Public Class Form7
         Try
             ' グリッドに選択セルがある場合
             If DataGridView1.SelectedCells IsNot Nothing AndAlso DataGridView1.SelectedCells.Count > 0 Then
+                ' 編集中のセルは先に確定し、その値を元の行に残す
+                DataGridView1.EndEdit()
                 ' 選択された行のオブジェクトを取得する
                 Dim selectRow As DataGridViewRow = DataGridView1.Rows(DataGridView1.SelectedCells(0).RowIndex)
 
@@ -136,7 +140,7 @@ Public Class Form7
                 End If
 
                 ' 移動する行の元となるオブジェクトを取得する
-                Dim oldRow As DataRow = RssDataTable.Rows(selectRow.Index)
+                Dim oldRow As DataRow = CType(selectRow.DataBoundItem, DataRowView).Row
 
                 ' 新しく追加する行のオブジェクトを生成する
                 Dim newRow As DataRow = RssDataTable.NewRow
@@ -148,8 +152,8 @@ Public Class Form7
                 Next
 
 
-                ' RssDataTable に、取得した選択行オブジェクトに対して +2 した位置に新しい行を挿入する(待ち行列で)
-                RssDataTable.Rows.InsertAt(newRow, selectRow.Index + 2)
+                ' RssDataTable に、選択行の一つ下のグリッド行が持つ DataRow の次の位置に新しい行を挿入する(待ち行列で)
+                RssDataTable.Rows.InsertAt(newRow, RssDataTable.Rows.IndexOf(CType(DataGridView1.Rows(selectRow.Index + 1).DataBoundItem, DataRowView).Row) + 1)
                 ' The copy is selected at its insert position; removing the original shifts it up
                 ' one row.
                 DataGridView1.Rows(selectRow.Index + 2).Selected = True

@@ -28,12 +28,20 @@ Public Class SettingsFormTests
     Public Sub BlogListShowsPasswordsDecryptedMovesRowsAndWritesThemEncrypted()
         File.WriteAllText("LoginData.xml", "<?xml version=""1.0"" standalone=""yes""?><LoginDataList>" &
             "<LoginData><Enabled>true</Enabled><BlogType>2</BlogType><LoginID>userA</LoginID><LoginPassword>" & Form1.EncryptPassword("pwA") & "</LoginPassword></LoginData>" &
+            "<LoginData><Enabled>true</Enabled><BlogType>4</BlogType><LoginID>userX</LoginID><LoginPassword>" & Form1.EncryptPassword("pwX") & "</LoginPassword></LoginData>" &
             "<LoginData><Enabled>false</Enabled><BlogType>3</BlogType><LoginID>userB</LoginID><LoginPassword>" & Form1.EncryptPassword("pwB") & "</LoginPassword></LoginData>" &
             "</LoginDataList>")
         Using dialog As New Form6()
             dialog.Show()
-            Assert.Equal({"pwA", "pwB"}, {dialog.DataGridView1.Rows(0).Cells(3).Value, dialog.DataGridView1.Rows(1).Cells(3).Value})
-            dialog.DataGridView1.Rows(1).Cells(2).Selected = True
+            Assert.Equal({"pwA", "pwX"}, {dialog.DataGridView1.Rows(0).Cells(3).Value, dialog.DataGridView1.Rows(1).Cells(3).Value})
+            Assert.Equal("****************", dialog.DataGridView1.Rows(0).Cells(3).FormattedValue)
+            dialog.DataGridView1.CurrentCell = dialog.DataGridView1.Rows(0).Cells(3)
+            dialog.DataGridView1.BeginEdit(False)
+            Assert.Equal("pwA", dialog.DataGridView1.EditingControl.Text)
+            dialog.DataGridView1.EndEdit()
+            ' Deleted as the grid's Delete key does it, the row stays in the table; grid row 1 is userB.
+            CType(dialog.DataGridView1.Rows(1).DataBoundItem, DataRowView).Delete()
+            dialog.DataGridView1.CurrentCell = dialog.DataGridView1.Rows(1).Cells(2)
             dialog.上へToolStripMenuItem.PerformClick()
             dialog.Button1.PerformClick()
         End Using
@@ -46,7 +54,7 @@ Public Class SettingsFormTests
     End Sub
 
     <Fact>
-    Public Sub FeedListUnselectAllIsWrittenByOkAndCancelWritesNothing()
+    Public Sub FeedListMoveAndUnselectAllAreWrittenByOkAndCancelWritesNothing()
         File.WriteAllText("RssData.xml", "<?xml version=""1.0"" standalone=""yes""?><RssDataList>" &
             "<RssData><Enabled>true</Enabled><RssName>A</RssName><RssUrl>http://headlines.yahoo.co.jp/rss/a.xml</RssUrl></RssData>" &
             "<RssData><Enabled>true</Enabled><RssName>B</RssName><RssUrl>http://gdata.youtube.com/feeds/b.xml</RssUrl></RssData>" &
@@ -54,12 +62,14 @@ Public Class SettingsFormTests
         Using dialog As New Form7()
             dialog.Show()
             Assert.Equal("http://gdata.youtube.com/feeds/b.xml", dialog.DataGridView1.Rows(1).Cells(2).Value)
+            dialog.DataGridView1.Rows(1).Cells(1).Selected = True
+            dialog.上へToolStripMenuItem.PerformClick()
             dialog.btnUnselect.PerformClick()
             dialog.Button1.PerformClick()
         End Using
         Dim written As String = File.ReadAllText("RssData.xml")
         Assert.DoesNotContain("<Enabled>true</Enabled>", written)
-        Assert.Contains("<RssName>B</RssName>", written)
+        Assert.Matches("(?s)<RssName>B</RssName>.*<RssName>A</RssName>", written)
         Using dialog As New Form7()
             dialog.Show()
             dialog.btnSelect.PerformClick()
