@@ -12,8 +12,8 @@ Public Class PathUrl
             If regKey Is Nothing Then
                 Return "C:\Program Files\Internet Explorer\iexplore.exe"
             End If
-            ' The value named "string" is returned as stored.
-            Dim path As String = CStr(regKey.GetValue("string", "C:\Program Files\Internet Explorer\iexplore.exe"))
+            ' The key's default value is returned as stored.
+            Dim path As String = CStr(regKey.GetValue("", "C:\Program Files\Internet Explorer\iexplore.exe"))
             Return path
         Catch ex As Exception
             Return "C:\Program Files\Internet Explorer\iexplore.exe"

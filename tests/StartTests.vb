@@ -38,8 +38,17 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub IEPathFallsBackToDefaultWhenKeyIsMissing()
+    Public Sub IEPathIsReadFromOpenCommandOrFallsBackToDefault()
         Assert.Equal("C:\Program Files\Internet Explorer\iexplore.exe", PathUrl.GetIEPath())
+        Dim name As String = "Applications\iexplore.exe\shell\open\command"
+        Try
+            Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(name)
+                key.SetValue("", "D:\IE\iexplore.exe")
+            End Using
+            Assert.Equal("D:\IE\iexplore.exe", PathUrl.GetIEPath())
+        Finally
+            Microsoft.Win32.Registry.ClassesRoot.DeleteSubKeyTree("Applications\iexplore.exe", False)
+        End Try
     End Sub
 
     <Fact>
