@@ -33,10 +33,11 @@ Partial Public Class Form1
                     ProgressBar1.Value = 0
                     Application.DoEvents()
                     Try
-                        ' The whole text is trimmed and then split on CRLF. For example,
-                        ' "foo\r\nbar\r\n" gives {"foo","bar"}. Spaces inside a line are kept, and
-                        ' a file using LF-only line breaks becomes a single entry.
-                        NGDescList = File.ReadAllText("NGTextList.txt", TEXT_ENCODING).Trim().Split(New String() {vbCrLf}, StringSplitOptions.None)
+                        ' The whole text is trimmed and then split on CRLF, dropping empty lines, as
+                        ' every title would contain an empty word. For example, "foo\r\n\r\nbar\r\n"
+                        ' gives {"foo","bar"}. Spaces inside a line are kept, and a file using LF-only
+                        ' line breaks becomes a single entry.
+                        NGDescList = File.ReadAllText("NGTextList.txt", TEXT_ENCODING).Trim().Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
                     Catch ex As Exception
                         NGDescList = Nothing
                     End Try
@@ -46,6 +47,8 @@ Partial Public Class Form1
                             rssData.Load("RssData.xml")
                         End If
                     Catch ex As Exception
+                        ' With no feed list read, the round goes on with no items.
+                        rssData = Nothing
                         MessageBox.Show("RSS情報が登録されていないか、読み込みに失敗しました。")
                     End Try
                     If rssData Is Nothing = False Then
@@ -86,16 +89,16 @@ Partial Public Class Form1
                                 ' this feed and moves on to the next one.
                                 Try
                                     Application.DoEvents()
-                                    Dim wc As New Net.WebClient
-                                    wc.DownloadFile(uri, tmpRssFileName)
-                                    wc.Dispose()
+                                    Using wc As New Net.WebClient
+                                        wc.DownloadFile(uri, tmpRssFileName)
+                                    End Using
                                     Application.DoEvents()
                                 Catch ex As Exception
                                     'ポストデータのエラーならもう一度トライ・ヤフー対策
                                     Application.DoEvents()
-                                    Dim wc2 As New Net.WebClient
-                                    wc2.DownloadFile(uri, tmpRssFileName)
-                                    wc2.Dispose()
+                                    Using wc2 As New Net.WebClient
+                                        wc2.DownloadFile(uri, tmpRssFileName)
+                                    End Using
                                     Application.DoEvents()
                                 End Try
                                 Dim xmlData As New Xml.XmlDocument()
@@ -137,10 +140,9 @@ Partial Public Class Form1
                                                 Select Case rssType
                                                     Case RSS_TYPE.YOUTUBE
                                                         ' The text between the first "<span>" and the next
-                                                        ' "</span>" is taken. A description without "<span>"
-                                                        ' makes index (1) throw; that exception is caught at
-                                                        ' the feed level, so the rest of that feed's items
-                                                        ' are lost.
+                                                        ' "</span>" is taken. An item whose description has no
+                                                        ' "<span>" is dropped, and the feed's other items stay.
+                                                        If Not xn.InnerText.Contains("<span>") Then Exit For
                                                         desc = xn.InnerText.Split(New String() {"<span>"}, StringSplitOptions.None)(1).Split(New String() {"</span>"}, StringSplitOptions.None)(0).Trim()
                                                         desc = HtmlDecode(desc)
                                                         ' When CheckDescription is on, the item is dropped

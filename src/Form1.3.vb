@@ -461,9 +461,9 @@ REDO:
             If (Me.sleepCount = 0) Then
                 Me.ProgressBar1.Value = 0
             End If
-            Dim sleepTime As Integer = My.Settings.sleepTime
+            ' A sleepTime of zero or less counts as 1, so the pause still ends in DoNext3a.
+            Dim sleepTime As Integer = Math.Max(My.Settings.sleepTime, 1)
 
-            ' A sleepTime of zero or less arms no timer and does not call DoNext3a from here.
             If (0 < sleepTime) Then
                 Dim maxCount As Integer = sleepTime \ 50
                 If (Me.sleepCount > maxCount) Then
@@ -483,8 +483,9 @@ REDO:
                     Return
                 End If
                 ' For example, with maxCount 20 and sleepCount 7 the bar shows 35. The last tick,
-                ' 21*100\20 = 105, is clamped to 100.
-                Dim value2 As Integer = Me.sleepCount * 100 \ maxCount
+                ' 21*100\20 = 105, is clamped to 100. A maxCount of 0, from a sleepTime under 50,
+                ' divides by 1.
+                Dim value2 As Integer = Me.sleepCount * 100 \ Math.Max(maxCount, 1)
                 If (value2 > 100) Then
                     value2 = 100
                 End If

@@ -79,10 +79,9 @@ Partial Public Class Form1
                 Else
                     strOutUrl = strHtml.Substring(intStartPos)
                 End If
-                ' String.Replace rewrites every copy of this address in the whole string at once,
-                ' not only the one found here. Later copies are then preceded by a quote or ">",
-                ' so the check above skips them.
-                strHtml = strHtml.Replace(strOutUrl, "<a href=""" & strOutUrl & """>" & strOutUrl & "</a>")
+                ' Only the copy found here is wrapped, so a longer address that starts with it, or
+                ' a copy already inside a link, is left for its own turn or for the check above.
+                strHtml = strHtml.Remove(intStartPos, strOutUrl.Length).Insert(intStartPos, "<a href=""" & strOutUrl & """>" & strOutUrl & "</a>")
 
                 intStartPos = strHtml.IndexOf(strOutUrl & "</a>", intStartPos) + strOutUrl.Length
             End While
@@ -648,8 +647,10 @@ Partial Public Class Form1
 
             ' The login word is showing, so the MSHTML document is handed to DoNext4_2.
             DoNext4_2(mshtmlDoc)
-        Catch
-            '処理なし
+        Catch ex As Exception
+            ' A page that fails here is given up, and the next account is taken.
+            DebugUtil.CatchException(ex)
+            DoParent()
         End Try
     End Sub
 

@@ -222,7 +222,9 @@ Partial Public Class Form1
             End Select
 
         Catch ex As Exception
-
+            ' A failure while filling or submitting gives up this account, as a missing field does.
+            DebugUtil.CatchException(ex)
+            DoParent()
         End Try
 
     End Sub

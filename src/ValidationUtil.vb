@@ -408,12 +408,16 @@ Friend Class ValidationUtil
             End If
 
         Next
+        ' A run that reaches the end of the text is kept as well.
+        If word.Length > 2 Then
+            words.Add(word)
+        End If
         Return words
     End Function
 
     ''' <summary>
-    ''' Classifies one character: full-width katakana or ー as StringOfFullSizeKatakanaOnly, a
-    ''' character from 亜 to 黑 as StringOfFullSizeOnly, anything else as StringOfFullAndHalfSize.
+    ''' Classifies one character: full-width katakana or ー as StringOfFullSizeKatakanaOnly, a CJK
+    ''' unified ideograph (kanji) as StringOfFullSizeOnly, anything else as StringOfFullAndHalfSize.
     ''' </summary>
     Private Shared Function GetStringFormatType(ByVal strValue As String) _
                             As InputFormatType
@@ -442,7 +446,7 @@ Friend Class ValidationUtil
         End If
 
         ' 全角漢字のみの場合
-        regexString = "^[亜-黑]*$"
+        regexString = "^\p{IsCJKUnifiedIdeographs}*$"
         regexObj = New Regex(regexString)
         If regexObj.Match(strValue, 0).Success = True Then
             Return InputFormatType.StringOfFullSizeOnly

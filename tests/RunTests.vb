@@ -31,7 +31,7 @@ Public Class RunTests
             "<RssData><Enabled>false</Enabled><RssName>L</RssName><RssUrl>http://news.livedoor.com/topics/none.xml</RssUrl></RssData>" &
             "</RssDataList>")
         File.WriteAllText("LoginData.xml", "<?xml version=""1.0"" standalone=""yes""?><LoginDataList><LoginData><Enabled>false</Enabled><BlogType>1</BlogType><LoginID>u</LoginID><LoginPassword></LoginPassword></LoginData></LoginDataList>")
-        WriteText("NGTextList.txt", "除外" & vbCrLf & "禁止")
+        WriteText("NGTextList.txt", "除外" & vbCrLf & vbCrLf & "禁止")
         WriteText("WhatsnewRssList.txt", "http://example.test/" & vbCrLf)
         Settings.CheckDescription = True
 
@@ -83,7 +83,9 @@ Public Class RunTests
             CallPrivate(f, "DoNext4_2", New TestDocument(New TestElement("input", "usr_password"), otherForm))
             Assert.False(otherForm.Submitted)
             Assert.True(CBool(GetPrivate(f, "isClose")))
-            Assert.Equal("MessageBoxForm::処理が終了しました。", closer.Seen.Single())
+            ' A page that can't be read moves on the same way.
+            CallPrivate(f, "DoNext4_2", CType(Nothing, mshtml.HTMLDocument))
+            Assert.Equal({"MessageBoxForm::処理が終了しました。", "MessageBoxForm::処理が終了しました。"}, closer.Seen)
         End Using
     End Sub
 
@@ -175,10 +177,26 @@ Public Class RunTests
     End Sub
 
     <Fact>
+    Public Sub WaitBeforePostingEndsInPostStepForNoOrShortSleepTime()
+        For Each sleepTime As Integer In {0, 10}
+            Settings.sleepTime = sleepTime
+            Using f As Form1 = PostingForm1(BLOG_TARGET_TYPE.T001_Ameba)
+                CallPrivate(f, "DoNext3")
+                Assert.True(f.Timer_ForSleep.Enabled)
+                Assert.Equal(1, GetPrivate(f, "sleepCount"))
+                CallPrivate(f, "DoNext3")
+                Assert.Equal(0, GetPrivate(f, "sleepCount"))
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub BareAddressIsLinkedOnceAndAttributeAddressIsLeft()
         Using f As Form1 = NewForm1()
             Assert.Equal("見て <a href=""http://a.example/x"">http://a.example/x</a> と <a href=""http://a.example/x"">http://a.example/x</a>" & vbCrLf & "<a href=""http://b.example/"">b</a>",
                          CallPrivate(f, "ReplaceHtmlURL", "見て http://a.example/x と http://a.example/x" & vbCrLf & "<a href=""http://b.example/"">b</a>"))
+            Assert.Equal("<a href=""http://c.example/"">c</a> <a href=""http://c.example/"">http://c.example/</a> <a href=""http://c.example/more"">http://c.example/more</a>",
+                         CallPrivate(f, "ReplaceHtmlURL", "<a href=""http://c.example/"">c</a> http://c.example/ http://c.example/more"))
         End Using
     End Sub
 
@@ -194,6 +212,8 @@ Public Class RunTests
         ' Words: アクション, 最新作, カタログ (映画 is too short), repeated to fifteen.
         Assert.Equal("アクションと最新作<br>、カタログ。アクションと最新作<br><br><a href=""http://u.example/"" target=""_blank"">http://u.example/</a><br>",
                      ValidationUtil.GetQuoteWordsBase("アクション映画の最新作カタログです", "http://u.example/"))
+        ' A word at the very end counts too.
+        Assert.StartsWith("カタログと", ValidationUtil.GetQuoteWordsBase("最新のカタログ", "http://u.example/"))
         Assert.Equal(Settings.quoteTemplateBase1 & "<br><a href=""http://u.example/"" target=""_blank"">http://u.example/</a><br>",
                      ValidationUtil.GetQuoteWordsBase("no words here", "http://u.example/"))
     End Sub
