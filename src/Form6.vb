@@ -60,7 +60,7 @@ Public Class Form6
         End Try
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             'LoginDataTableをクリアする
             Me.LoginDataSet.Tables(0).Rows.Clear()

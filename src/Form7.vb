@@ -52,7 +52,7 @@ Public Class Form7
     End Sub
 
 
-    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form7_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Clearing first means only the rows read from the file appear, because ReadXml adds
             ' rows to the existing RssData table. If the file is missing, the grid starts empty.
