@@ -36,21 +36,21 @@ Friend Class ValidationUtil
     Private Shared Function GetQuoteWords(ByVal strValue As String) _
                              As String
 
-        Dim baseNumValue1 As Integer '基本数点1
-        Dim baseNumValue2 As Integer
-        Dim baseNumValue3 As Integer
-        Dim baseNumValue4 As Integer
-        Dim baseNumValue5 As Integer
-        Dim baseNumValue6 As Integer
-        Dim baseNumValue7 As Integer
-        Dim baseNumValue8 As Integer
-        Dim baseNumValue9 As Integer
-        Dim baseNumValue10 As Integer
-        Dim baseNumValue11 As Integer
-        Dim baseNumValue12 As Integer
-        Dim baseNumValue13 As Integer
-        Dim baseNumValue14 As Integer
-        Dim baseNumValue15 As Integer
+        Dim wordSpacing As Integer '基本数点
+        Dim position1 As Integer
+        Dim position2 As Integer
+        Dim position3 As Integer
+        Dim position4 As Integer
+        Dim position5 As Integer
+        Dim position6 As Integer
+        Dim position7 As Integer
+        Dim position8 As Integer
+        Dim position9 As Integer
+        Dim position10 As Integer
+        Dim position11 As Integer
+        Dim position12 As Integer
+        Dim position13 As Integer
+        Dim position14 As Integer
         Dim words As ArrayList = GetWords(strValue)
         ' Counted before padding, so the spacing below is based on the real number of words.
         Dim strCount As Integer = words.Count
@@ -73,47 +73,45 @@ Friend Class ValidationUtil
                 words.Add(words.Item(index))
             Next
         End If
-        ' Spacing is strCount \ 15, at least 1; the positions below are spacing × k − 1 for k = 1
+        ' Spacing is strCount \ 15, at least 1; positionK is spacing × k − 1 for k = 1
         ' to 14, the highest being 14 × spacing − 1, always below the count. Example: 45 words
         ' give spacing 3 and positions 2, 5 … 41; under 30 words give positions 0 to 13.
-        baseNumValue1 = strCount \ 15
-        If baseNumValue1 = 0 Then
-            baseNumValue1 = 1
+        wordSpacing = strCount \ 15
+        If wordSpacing = 0 Then
+            wordSpacing = 1
         End If
-        ' Variable numbers do not follow k: for k = 1 to 14 they are 2, 9 to 15, then 3 to 8, so
-        ' the lines below read positions from first to last.
-        baseNumValue2 = baseNumValue1 * 1 - 1
-        baseNumValue9 = baseNumValue1 * 2 - 1
-        baseNumValue10 = baseNumValue1 * 3 - 1
-        baseNumValue11 = baseNumValue1 * 4 - 1
-        baseNumValue12 = baseNumValue1 * 5 - 1
-        baseNumValue13 = baseNumValue1 * 6 - 1
-        baseNumValue14 = baseNumValue1 * 7 - 1
-        baseNumValue15 = baseNumValue1 * 8 - 1
-        baseNumValue3 = baseNumValue1 * 9 - 1
-        baseNumValue4 = baseNumValue1 * 10 - 1
-        baseNumValue5 = baseNumValue1 * 11 - 1
-        baseNumValue6 = baseNumValue1 * 12 - 1
-        baseNumValue7 = baseNumValue1 * 13 - 1
-        baseNumValue8 = baseNumValue1 * 14 - 1
-        Dim tmpStrResult As String = GetQuoteTemplate(CStr(words.Item(baseNumValue2)), CStr(words.Item(baseNumValue9)))
+        position1 = wordSpacing * 1 - 1
+        position2 = wordSpacing * 2 - 1
+        position3 = wordSpacing * 3 - 1
+        position4 = wordSpacing * 4 - 1
+        position5 = wordSpacing * 5 - 1
+        position6 = wordSpacing * 6 - 1
+        position7 = wordSpacing * 7 - 1
+        position8 = wordSpacing * 8 - 1
+        position9 = wordSpacing * 9 - 1
+        position10 = wordSpacing * 10 - 1
+        position11 = wordSpacing * 11 - 1
+        position12 = wordSpacing * 12 - 1
+        position13 = wordSpacing * 13 - 1
+        position14 = wordSpacing * 14 - 1
+        Dim tmpStrResult As String = GetQuoteTemplate(CStr(words.Item(position1)), CStr(words.Item(position2)))
         ' Each block adds a phrase from one word and a quote line from the next two; quoteLines of
         ' 1 or less gives only the first line, and values above 5 stop at five.
         Dim blogLines As Integer = My.Settings.quoteLines - 1
         If (blogLines > 0) Then
-            tmpStrResult = tmpStrResult + GetConnectWordTemplate(CStr(words.Item(baseNumValue10))) + GetQuoteTemplate(CStr(words.Item(baseNumValue11)), CStr(words.Item(baseNumValue12)))
+            tmpStrResult = tmpStrResult + GetConnectWordTemplate(CStr(words.Item(position3))) + GetQuoteTemplate(CStr(words.Item(position4)), CStr(words.Item(position5)))
             blogLines = blogLines - 1
         End If
         If (blogLines > 0) Then
-            tmpStrResult = tmpStrResult + GetConnectWordTemplate(CStr(words.Item(baseNumValue13))) + GetQuoteTemplate(CStr(words.Item(baseNumValue14)), CStr(words.Item(baseNumValue15)))
+            tmpStrResult = tmpStrResult + GetConnectWordTemplate(CStr(words.Item(position6))) + GetQuoteTemplate(CStr(words.Item(position7)), CStr(words.Item(position8)))
             blogLines = blogLines - 1
         End If
         If (blogLines > 0) Then
-            tmpStrResult = tmpStrResult + GetConnectWordTemplate(CStr(words.Item(baseNumValue3))) + GetQuoteTemplate(CStr(words.Item(baseNumValue4)), CStr(words.Item(baseNumValue5)))
+            tmpStrResult = tmpStrResult + GetConnectWordTemplate(CStr(words.Item(position9))) + GetQuoteTemplate(CStr(words.Item(position10)), CStr(words.Item(position11)))
             blogLines = blogLines - 1
         End If
         If (blogLines > 0) Then
-            tmpStrResult = tmpStrResult + GetConnectWordTemplate(CStr(words.Item(baseNumValue6))) + GetQuoteTemplate(CStr(words.Item(baseNumValue7)), CStr(words.Item(baseNumValue8)))
+            tmpStrResult = tmpStrResult + GetConnectWordTemplate(CStr(words.Item(position12))) + GetQuoteTemplate(CStr(words.Item(position13)), CStr(words.Item(position14)))
             blogLines = blogLines - 1
         End If
         Return tmpStrResult
