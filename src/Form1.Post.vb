@@ -137,8 +137,8 @@ Partial Public Class Form1
                             End If
                             inputList = doc.getElementsByTagName("input")
                             For Each input In inputList
-                                If (CType(input, mshtml.DispHTMLInputElement).value = "この内容で送信する") Then
-                                    CType(input, mshtml.DispHTMLInputElement).click()
+                                If (input.value = "この内容で送信する") Then
+                                    input.click()
                                     Return False
                                 End If
                             Next
@@ -423,8 +423,8 @@ REDO:
                             doc = CType(Me.WebBrowser1.Document.DomDocument, mshtml.HTMLDocument)
                             objList = doc.getElementsByTagName("a")
                             For Each obj1 In objList
-                                If (CType(obj1, mshtml.DispHTMLAnchorElement).innerText IsNot Nothing) AndAlso CType(obj1, mshtml.DispHTMLAnchorElement).innerText.Contains("記事を書く") AndAlso CType(obj1, mshtml.DispHTMLAnchorElement).href IsNot Nothing AndAlso CType(obj1, mshtml.DispHTMLAnchorElement).href.EndsWith("/edit") Then
-                                    Me.blogAddEntryUrl = CType(obj1, mshtml.DispHTMLAnchorElement).href
+                                If (obj1.innerText IsNot Nothing) AndAlso obj1.innerText.Contains("記事を書く") AndAlso obj1.href IsNot Nothing AndAlso obj1.href.EndsWith("/edit") Then
+                                    Me.blogAddEntryUrl = obj1.href
                                     Me.DoUrl(Me.blogAddEntryUrl)
                                     Exit For
                                 End If

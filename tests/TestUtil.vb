@@ -113,8 +113,8 @@ End Class
 ''' and a record of the clicks and submits it receives.
 ''' </summary>
 Public Class TestElement
-    Implements HTMLInputElement, DispHTMLInputElement, HTMLInputTextElement, HTMLOptionButtonElement,
-        HTMLFormElement, HTMLSelectElement, HTMLTextAreaElement, HTMLAnchorElement, DispHTMLAnchorElement, HTMLIFrame
+    Implements HTMLInputElement, HTMLInputTextElement, HTMLOptionButtonElement,
+        HTMLFormElement, HTMLSelectElement, HTMLTextAreaElement, HTMLAnchorElement, HTMLIFrame
 
     Public TagName As String
     Public Id As String
@@ -136,7 +136,7 @@ Public Class TestElement
     Public Property name As String Implements HTMLInputElement.name
     Public Property checked As Boolean Implements HTMLOptionButtonElement.checked
     Public Property selectedIndex As Integer Implements HTMLSelectElement.selectedIndex
-    Public Property href As String Implements HTMLAnchorElement.href, DispHTMLAnchorElement.href
+    Public Property href As String Implements HTMLAnchorElement.href
     Public Property src As String Implements HTMLIFrame.src
 
     Private ReadOnly Property FormElement As HTMLFormElement Implements HTMLSelectElement.form, HTMLTextAreaElement.form

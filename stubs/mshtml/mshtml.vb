@@ -33,10 +33,6 @@ Namespace mshtml
         ReadOnly Property name As String
     End Interface
 
-    Public Interface DispHTMLInputElement
-        Inherits IHTMLElement
-    End Interface
-
     Public Interface HTMLInputTextElement
         Inherits IHTMLElement
     End Interface
@@ -63,11 +59,6 @@ Namespace mshtml
     End Interface
 
     Public Interface HTMLAnchorElement
-        Inherits IHTMLElement
-        ReadOnly Property href As String
-    End Interface
-
-    Public Interface DispHTMLAnchorElement
         Inherits IHTMLElement
         ReadOnly Property href As String
     End Interface
