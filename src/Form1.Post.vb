@@ -130,11 +130,8 @@ Partial Public Class Form1
                             Dim resource As mshtml.HTMLSelectElement = Nothing
                             Dim inputList As mshtml.IHTMLElementCollection = Nothing
                             doc = CType(Me.WebBrowser1.Document.DomDocument, mshtml.HTMLDocument)
-                            Dim tagname As String = "resource"
-                            If (Not String.IsNullOrEmpty(tagname)) Then
-                                resource = CType(doc.getElementById(tagname), mshtml.HTMLSelectElement)
-                                resource.selectedIndex = 1
-                            End If
+                            resource = CType(doc.getElementById("resource"), mshtml.HTMLSelectElement)
+                            resource.selectedIndex = 1
                             inputList = doc.getElementsByTagName("input")
                             For Each input In inputList
                                 If (input.value = "この内容で送信する") Then

@@ -373,7 +373,6 @@ Partial Public Class Form1
                     ' and the call returns whether or not one was found.
                     If strUrl.StartsWith("http://login.mail.goo.ne.jp/certify-cgi/logout_finish.cgi?") Then
                         Dim mshtmlElemListInput As IHTMLElementCollection = mshtmlDoc.getElementsByTagName("input")
-                        Dim strInputValue As String = ""
                         For Each mshtmlElem As HTMLInputElement In mshtmlElemListInput
                             If mshtmlElem.value = "ログイン" Then
                                 mshtmlElem.click()
@@ -402,7 +401,6 @@ Partial Public Class Form1
                         Next
                     ElseIf strUrl.StartsWith("http://regist.excite.co.jp/idcenter/logout/?pname=xmy") Then
                         Dim mshtmlElemListInput As IHTMLElementCollection = mshtmlDoc.getElementsByTagName("input")
-                        Dim strInputValue As String = ""
                         For Each mshtmlElem As HTMLInputElement In mshtmlElemListInput
                             If mshtmlElem.value = "ログアウト" Then
                                 mshtmlElem.click()

@@ -114,14 +114,12 @@ Partial Public Class Form1
                                 ' non-empty, and the scan then stops. An Exit For taken from a
                                 ' blocked check ends the scan before that, which drops the item.
                                 For Each xitem As Xml.XmlNode In xitems
-                                    Dim xnl As Xml.XmlNodeList = xitem.ChildNodes()
                                     Dim title As String = Nothing
                                     Dim url As String = Nothing
                                     Dim desc As String = Nothing
                                     Dim flg As Boolean = False
-                                    For Each xn As Xml.XmlNode In xnl
-                                        Dim s As String = xn.Name
-                                        Select Case s
+                                    For Each xn As Xml.XmlNode In xitem.ChildNodes
+                                        Select Case xn.Name
                                             Case "title"
                                                 title = xn.InnerText
                                                 If Not NGDescList Is Nothing Then
@@ -162,15 +160,13 @@ Partial Public Class Form1
                                                             ' The text between the first "</a><br>" and the next
                                                             ' "</p>" is taken, "<br>" is removed, and "・"
                                                             ' characters are trimmed from both ends.
-                                                            Dim d1 As String = xn.InnerText.Split(New String() {"</a><br>"}, StringSplitOptions.None)(1).Split(New String() {"</p>"}, StringSplitOptions.None)(0).Trim().Replace("<br>", "").Replace("</p>", "")
-                                                            d1 = d1.Trim(New Char() {"・"c})
-                                                            desc = d1
+                                                            desc = xn.InnerText.Split(New String() {"</a><br>"}, StringSplitOptions.None)(1).Split(New String() {"</p>"}, StringSplitOptions.None)(0).Trim().Replace("<br>", "").Replace("</p>", "")
+                                                            desc = desc.Trim(New Char() {"・"c})
                                                             ' The cmn_thumb_res paragraph is used only for the
                                                             ' blocked-word check below; it never becomes the
                                                             ' description.
-                                                            Dim d2 As String = xn.InnerText.Split(New String() {"<p class=""cmn_thumb_res"">"}, StringSplitOptions.None)(1).Split(New String() {"</p>"}, StringSplitOptions.None)(0).Trim().Replace("<br>", "").Replace("</p>", "")
-                                                            d2 = d2.Trim(New Char() {"・"c})
-                                                            Dim desc2 As String = d2
+                                                            Dim desc2 As String = xn.InnerText.Split(New String() {"<p class=""cmn_thumb_res"">"}, StringSplitOptions.None)(1).Split(New String() {"</p>"}, StringSplitOptions.None)(0).Trim().Replace("<br>", "").Replace("</p>", "")
+                                                            desc2 = desc2.Trim(New Char() {"・"c})
                                                             If Not NGDescList Is Nothing Then
                                                                 flg = False
                                                                 For Each s3 As String In NGDescList
@@ -269,8 +265,7 @@ Partial Public Class Form1
 
         Try
             ' On failure the previous array is kept and the message is shown on every call.
-            Dim whatsnewRssListText As String = File.ReadAllText("WhatsnewRssList.txt", TEXT_ENCODING)
-            whatsnewRssList = whatsnewRssListText.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+            whatsnewRssList = File.ReadAllText("WhatsnewRssList.txt", TEXT_ENCODING).Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         Catch ex As Exception
             MessageBox.Show("WhatsnewRssList.txt が見つからないか、読み込みに失敗しました。")
         End Try

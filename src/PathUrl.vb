@@ -13,8 +13,7 @@ Public Class PathUrl
                 Return "C:\Program Files\Internet Explorer\iexplore.exe"
             End If
             ' The key's default value is returned as stored.
-            Dim path As String = CStr(regKey.GetValue("", "C:\Program Files\Internet Explorer\iexplore.exe"))
-            Return path
+            Return CStr(regKey.GetValue("", "C:\Program Files\Internet Explorer\iexplore.exe"))
         Catch ex As Exception
             Return "C:\Program Files\Internet Explorer\iexplore.exe"
         Finally

@@ -146,8 +146,7 @@ Friend Class ValidationUtil
     ''' </summary>
     Private Shared Function GetQuoteTemplate(ByVal word1 As String, ByVal word2 As String) As String
         Thread.Sleep((DateTime.Now.Minute Mod 3) + 2)
-        Dim tmps As String = GetQuoteTemplate()
-        Return GetQuoteString(tmps, word1, word2)
+        Return GetQuoteString(GetQuoteTemplate(), word1, word2)
     End Function
 
     ''' <summary>
