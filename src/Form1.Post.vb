@@ -449,7 +449,7 @@ REDO:
     ''' <summary>
     ''' Makes the pause between steps as a chain of Timer_ForSleep ticks instead of blocking, and
     ''' fills ProgressBar1 as it goes. When sleepCount passes sleepTime \ 50, it resets the count
-    ''' and calls DoNext3a. For example, sleepTime 1000 gives maxCount 20: the timer is armed 21
+    ''' and calls DoNext3a. For example, sleepTime 1000 gives maxSleepCount 20: the timer is armed 21
     ''' times, and the 22nd call (sleepCount 21 &gt; 20) continues.
     ''' </summary>
     Private Sub DoNext3()
@@ -461,36 +461,34 @@ REDO:
             ' A sleepTime of zero or less counts as 1, so the pause still ends in DoNext3a.
             Dim sleepTime As Integer = Math.Max(My.Settings.sleepTime, 1)
 
-            If (0 < sleepTime) Then
-                Dim maxCount As Integer = sleepTime \ 50
-                If (Me.sleepCount > maxCount) Then
-                    Me.sleepCount = 0
-                    Me.DoNext3a()
-                    Return
-                End If
-                Me.sleepCount += 1
-                ' When stopped or closing, the count is cleared so the next pause starts from
-                ' zero, and the timer is not re-armed.
-                If (Me.Button1.Enabled) Then
-                    sleepCount = 0
-                    Return
-                End If
-                If (Me.isClose) Then
-                    sleepCount = 0
-                    Return
-                End If
-                ' For example, with maxCount 20 and sleepCount 7 the bar shows 35. The last tick,
-                ' 21*100\20 = 105, is clamped to 100. A maxCount of 0, from a sleepTime under 50,
-                ' divides by 1.
-                Dim value2 As Integer = Me.sleepCount * 100 \ Math.Max(maxCount, 1)
-                If (value2 > 100) Then
-                    value2 = 100
-                End If
-                Me.ProgressBar1.Value = value2
-                Application.DoEvents()
-
-                Me.Timer_ForSleep.Enabled = True
+            Dim maxSleepCount As Integer = sleepTime \ 50
+            If (Me.sleepCount > maxSleepCount) Then
+                Me.sleepCount = 0
+                Me.DoNext3a()
+                Return
             End If
+            Me.sleepCount += 1
+            ' When stopped or closing, the count is cleared so the next pause starts from
+            ' zero, and the timer is not re-armed.
+            If (Me.Button1.Enabled) Then
+                sleepCount = 0
+                Return
+            End If
+            If (Me.isClose) Then
+                sleepCount = 0
+                Return
+            End If
+            ' For example, with maxSleepCount 20 and sleepCount 7 the bar shows 35. The last tick,
+            ' 21*100\20 = 105, is clamped to 100. A maxSleepCount of 0, from a sleepTime under 50,
+            ' divides by 1.
+            Dim value2 As Integer = Me.sleepCount * 100 \ Math.Max(maxSleepCount, 1)
+            If (value2 > 100) Then
+                value2 = 100
+            End If
+            Me.ProgressBar1.Value = value2
+            Application.DoEvents()
+
+            Me.Timer_ForSleep.Enabled = True
         Catch ex As Exception
             DebugUtil.CatchException(ex)
         End Try
