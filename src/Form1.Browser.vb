@@ -10,126 +10,125 @@ Partial Public Class Form1
     Private Sub DoNext4_2(ByVal mshtmlDoc As mshtml.HTMLDocument)
 
         Try
-            Dim iEle As mshtml.HTMLInputTextElement = Nothing
-            Dim iEle2 As mshtml.HTMLOptionButtonElement = Nothing
-            Dim iEle3 As mshtml.HTMLFormElement = Nothing
+            Dim inputElement As mshtml.HTMLInputTextElement = Nothing
+            Dim checkboxElement As mshtml.HTMLOptionButtonElement = Nothing
+            Dim formElement As mshtml.HTMLFormElement = Nothing
 
-            Dim dest As String = ""
-            Dim id1 As String = ""
-            Dim id2 As String = ""
+            Dim idForm As String = ""
+            Dim idUser As String = ""
+            Dim idPassword As String = ""
             Dim idCheckbox As String = ""
 
-            ' Each case sets dest to the form id, id1 to the user field, id2 to the password
-            ' field, and idCheckbox to the checkbox. A target with no checkbox id leaves
-            ' idCheckbox empty, which skips the checkbox step. For example, "form1" with
+            ' Each case sets the ids of the form, the user and password fields and the checkbox.
+            ' A target with no checkbox id leaves idCheckbox empty, which skips the checkbox step. For example, "form1" with
             ' "username", "password" and "remember" fills those two fields, ticks "remember", then
             ' submits "form1".
             Select Case Me.blogTarget
                 Case BLOG_TARGET_TYPE.T001_Ameba
-                    dest = "srvLoginForm"
-                    id1 = "usr_name" : id2 = "usr_password" : idCheckbox = "saveFlg"
+                    idForm = "srvLoginForm"
+                    idUser = "usr_name" : idPassword = "usr_password" : idCheckbox = "saveFlg"
 
                 Case BLOG_TARGET_TYPE.T002_LiveDoor
-                    dest = "loginForm"
-                    id1 = "livedoor_id" : id2 = "password" : idCheckbox = "check_auto_login"
+                    idForm = "loginForm"
+                    idUser = "livedoor_id" : idPassword = "password" : idCheckbox = "check_auto_login"
 
                 Case BLOG_TARGET_TYPE.T003_FC2
-                    dest = "login2"
-                    id1 = "id" : id2 = "pass" : idCheckbox = "dummy"
+                    idForm = "login2"
+                    idUser = "id" : idPassword = "pass" : idCheckbox = "dummy"
 
                 Case BLOG_TARGET_TYPE.T004_Cocolog
-                    dest = "form1"
-                    id1 = "username" : id2 = "password" : idCheckbox = "remember"
+                    idForm = "form1"
+                    idUser = "username" : idPassword = "password" : idCheckbox = "remember"
 
                 Case BLOG_TARGET_TYPE.T005_HatenaDiary
-                    dest = "form1"
-                    id1 = "login-name" : id2 = "password" : idCheckbox = "auto_login"
+                    idForm = "form1"
+                    idUser = "login-name" : idPassword = "password" : idCheckbox = "auto_login"
 
                 Case BLOG_TARGET_TYPE.T006_Drecom
-                    dest = "form1"
-                    id1 = "account_name" : id2 = "account_password" : idCheckbox = "account_remember"
+                    idForm = "form1"
+                    idUser = "account_name" : idPassword = "account_password" : idCheckbox = "account_remember"
 
                 Case BLOG_TARGET_TYPE.T007_Seesaa
-                    dest = "form1"
-                    id1 = "member__email" : id2 = "member__password" : idCheckbox = ""
+                    idForm = "form1"
+                    idUser = "member__email" : idPassword = "member__password" : idCheckbox = ""
 
                 Case BLOG_TARGET_TYPE.T008_Yahoo
-                    dest = "form1"
-                    id1 = "username" : id2 = "passwd" : idCheckbox = "persistent"
+                    idForm = "form1"
+                    idUser = "username" : idPassword = "passwd" : idCheckbox = "persistent"
 
                 Case BLOG_TARGET_TYPE.T009_DTI
-                    dest = "form001"
-                    id1 = "id" : id2 = "pass"
+                    idForm = "form001"
+                    idUser = "id" : idPassword = "pass"
 
                 Case BLOG_TARGET_TYPE.T010_Yaplog
-                    dest = "form1"
-                    id1 = "uid" : id2 = "pass" : idCheckbox = "npara"
+                    idForm = "form1"
+                    idUser = "uid" : idPassword = "pass" : idCheckbox = "npara"
 
                 Case BLOG_TARGET_TYPE.T011_Goo
-                    dest = "f1"
-                    id1 = "uname" : id2 = "pass" : idCheckbox = "auto"
+                    idForm = "f1"
+                    idUser = "uname" : idPassword = "pass" : idCheckbox = "auto"
 
                 Case BLOG_TARGET_TYPE.T012_Excite
-                    dest = "form1"
-                    id1 = "acctname" : id2 = "passwd"
+                    idForm = "form1"
+                    idUser = "acctname" : idPassword = "passwd"
 
                 Case BLOG_TARGET_TYPE.T013_Ninja
-                    dest = "form1"
-                    id1 = "email" : id2 = "password"
+                    idForm = "form1"
+                    idUser = "email" : idPassword = "password"
 
                 Case BLOG_TARGET_TYPE.T014_JUGEM
-                    dest = "login_form"
-                    id1 = "account_name" : id2 = "password" : idCheckbox = "isSavePass"
+                    idForm = "login_form"
+                    idUser = "account_name" : idPassword = "password" : idCheckbox = "isSavePass"
 
                 Case BLOG_TARGET_TYPE.S001_Mixi
-                    dest = "form1"
-                    id1 = "email" : id2 = "password" : idCheckbox = "sticky"
+                    idForm = "form1"
+                    idUser = "email" : idPassword = "password" : idCheckbox = "sticky"
 
                 Case BLOG_TARGET_TYPE.S002_GREE
-                    dest = "form1"
-                    id1 = "user_name" : id2 = "user_password" : idCheckbox = "login_status"
+                    idForm = "form1"
+                    idUser = "user_name" : idPassword = "user_password" : idCheckbox = "login_status"
 
                 Case BLOG_TARGET_TYPE.S003_Sexi
-                    dest = "form1"
-                    id1 = "username" : id2 = "password" : idCheckbox = "is_save"
+                    idForm = "form1"
+                    idUser = "username" : idPassword = "password" : idCheckbox = "is_save"
 
                 Case BLOG_TARGET_TYPE.S004_Sexii
-                    dest = "form1"
-                    id1 = "username" : id2 = "password" : idCheckbox = "is_save"
+                    idForm = "form1"
+                    idUser = "username" : idPassword = "password" : idCheckbox = "is_save"
 
                 Case BLOG_TARGET_TYPE.S005_PP
-                    dest = "form1"
-                    id1 = "username" : id2 = "password" : idCheckbox = "is_save"
+                    idForm = "form1"
+                    idUser = "username" : idPassword = "password" : idCheckbox = "is_save"
 
                 Case BLOG_TARGET_TYPE.T015_MovableType
-                    dest = "form1"
-                    id1 = "username" : id2 = "password" : idCheckbox = "remember"
+                    idForm = "form1"
+                    idUser = "username" : idPassword = "password" : idCheckbox = "remember"
 
                 Case BLOG_TARGET_TYPE.T016_HatenaBlog
-                    dest = "form1"
-                    id1 = "login-name" : id2 = "password" : idCheckbox = "auto_login"
+                    idForm = "form1"
+                    idUser = "login-name" : idPassword = "password" : idCheckbox = "auto_login"
 
             End Select
 
             ' An empty id skips the field. A named field that is absent means the page is not the
             ' expected form, so DoParent takes over and nothing is submitted.
-            If Not String.IsNullOrEmpty(id1) Then
-                iEle = mshtmlDoc.getElementById(id1)
-                If iEle IsNot Nothing Then
+            If Not String.IsNullOrEmpty(idUser) Then
+                inputElement = mshtmlDoc.getElementById(idUser)
+                If inputElement IsNot Nothing Then
                     ' Lets pending window messages run before each write into the page.
                     Application.DoEvents()
-                    iEle.value = Me.loginId
+                    inputElement.value = Me.loginId
                 Else
                     DoParent()
                     Exit Sub
                 End If
             End If
 
-            If Not String.IsNullOrEmpty(id2) Then
-                iEle = mshtmlDoc.getElementById(id2)
-                If iEle IsNot Nothing Then
+            If Not String.IsNullOrEmpty(idPassword) Then
+                inputElement = mshtmlDoc.getElementById(idPassword)
+                If inputElement IsNot Nothing Then
                     Application.DoEvents()
-                    iEle.value = DecryptPassword(Me.loginPass)
+                    inputElement.value = DecryptPassword(Me.loginPass)
                 Else
                     DoParent()
                     Exit Sub
@@ -138,10 +137,10 @@ Partial Public Class Form1
 
             ' A missing checkbox is not treated as a failure. The login goes ahead without it.
             If Not String.IsNullOrEmpty(idCheckbox) Then
-                iEle2 = mshtmlDoc.getElementById(idCheckbox)
-                If iEle2 IsNot Nothing Then
+                checkboxElement = mshtmlDoc.getElementById(idCheckbox)
+                If checkboxElement IsNot Nothing Then
                     Application.DoEvents()
-                    iEle2.checked = Me.loginCheckBoxValue
+                    checkboxElement.checked = Me.loginCheckBoxValue
                 End If
             End If
 
@@ -175,30 +174,30 @@ Partial Public Class Form1
                         End If
                     Next
 
-                ' All other targets submit the form found by dest. When that lookup returns
+                ' All other targets submit the form found by idForm. When that lookup returns
                 ' Nothing, the first form on the page is used. When no form exists at all, control
                 ' goes to DoParent.
                 Case Else
-                    If Not String.IsNullOrEmpty(dest) Then
+                    If Not String.IsNullOrEmpty(idForm) Then
                         Try
-                            ' If this lookup throws, iEle3 stays Nothing, and the block below
+                            ' If this lookup throws, formElement stays Nothing, and the block below
                             ' falls through to the first-form path.
-                            iEle3 = mshtmlDoc.getElementById(dest)
+                            formElement = mshtmlDoc.getElementById(idForm)
                         Catch ex As Exception
 
                         End Try
 
                         Try
-                            If iEle3 IsNot Nothing Then
+                            If formElement IsNot Nothing Then
                                 Application.DoEvents()
-                                iEle3.submit()
+                                formElement.submit()
                             Else
                                 ' Takes index 0 of the form collection, which is the first form in
                                 ' document order.
-                                iEle3 = mshtmlDoc.getElementsByTagName("Form").item(, 0)
-                                If iEle3 IsNot Nothing Then
+                                formElement = mshtmlDoc.getElementsByTagName("Form").item(, 0)
+                                If formElement IsNot Nothing Then
                                     Application.DoEvents()
-                                    iEle3.submit()
+                                    formElement.submit()
                                 Else
                                     DoParent()
                                     Exit Sub
@@ -207,10 +206,10 @@ Partial Public Class Form1
                         Catch ex As Exception
                             ' The same first-form fallback runs when submitting the form found by
                             ' id throws.
-                            iEle3 = mshtmlDoc.getElementsByTagName("Form").item(, 0)
-                            If iEle3 IsNot Nothing Then
+                            formElement = mshtmlDoc.getElementsByTagName("Form").item(, 0)
+                            If formElement IsNot Nothing Then
                                 Application.DoEvents()
-                                iEle3.submit()
+                                formElement.submit()
                             Else
                                 DoParent()
                                 Exit Sub
