@@ -177,11 +177,11 @@ Partial Public Class Form1
                     ' goes 1*100\19 = 5 at i=0 and 19*100\19 = 100 at i=18, and at i=19 the value
                     ' 105 is clamped to 100.
                     For i As Integer = Me.submittedCount To 19
-                        Dim value2 As Integer = (i + 1) * 100 \ 19
-                        If (value2 > 100) Then
-                            value2 = 100
+                        Dim progressValue As Integer = (i + 1) * 100 \ 19
+                        If (progressValue > 100) Then
+                            progressValue = 100
                         End If
-                        Me.ProgressBar1.Value = value2
+                        Me.ProgressBar1.Value = progressValue
                         Application.DoEvents()
 
                         objUrl = Me.WebBrowser1.Url.ToString()
@@ -481,11 +481,11 @@ REDO:
             ' For example, with maxSleepCount 20 and sleepCount 7 the bar shows 35. The last tick,
             ' 21*100\20 = 105, is clamped to 100. A maxSleepCount of 0, from a sleepTime under 50,
             ' divides by 1.
-            Dim value2 As Integer = Me.sleepCount * 100 \ Math.Max(maxSleepCount, 1)
-            If (value2 > 100) Then
-                value2 = 100
+            Dim progressValue As Integer = Me.sleepCount * 100 \ Math.Max(maxSleepCount, 1)
+            If (progressValue > 100) Then
+                progressValue = 100
             End If
-            Me.ProgressBar1.Value = value2
+            Me.ProgressBar1.Value = progressValue
             Application.DoEvents()
 
             Me.Timer_ForSleep.Enabled = True

@@ -62,14 +62,14 @@ Partial Public Class Form1
                         ' entries. Each entry is read by position rather than by element name:
                         ' child 0 is the enable flag, child 1 is the display name and child 2 is
                         ' the URL, so their order in the file matters.
-                        For Each xml2 As Xml.XmlNode In rssData.ChildNodes(1).ChildNodes
+                        For Each rssEntry As Xml.XmlNode In rssData.ChildNodes(1).ChildNodes
                             'RSSファイルをダウンロードし読み込み、ArrayListに情報を格納する。
-                            Dim isAutoUse As String = xml2.ChildNodes(0).InnerText
+                            Dim isAutoUse As String = rssEntry.ChildNodes(0).InnerText
                             ' Only a case-insensitive "true" enables a feed. An empty or other
                             ' value skips it.
                             If Not isAutoUse.ToLower.Equals("true") Then Continue For
-                            Dim name As String = xml2.ChildNodes(1).InnerText
-                            Dim uri As String = xml2.ChildNodes(2).InnerText
+                            Dim name As String = rssEntry.ChildNodes(1).InnerText
+                            Dim uri As String = rssEntry.ChildNodes(2).InnerText
                             If String.IsNullOrEmpty(uri) Then Continue For
                             Dim rssType As RSS_TYPE
                             If uri.StartsWith(RSS_YAHOO) Then
@@ -124,8 +124,8 @@ Partial Public Class Form1
                                                 title = xn.InnerText
                                                 If Not NGDescList Is Nothing Then
                                                     flg = False
-                                                    For Each s3 As String In NGDescList
-                                                        If title.Contains(s3) Then
+                                                    For Each ngWord As String In NGDescList
+                                                        If title.Contains(ngWord) Then
                                                             flg = True
                                                             Exit For
                                                         End If
@@ -169,8 +169,8 @@ Partial Public Class Form1
                                                             desc2 = desc2.Trim(New Char() {"・"c})
                                                             If Not NGDescList Is Nothing Then
                                                                 flg = False
-                                                                For Each s3 As String In NGDescList
-                                                                    If desc2.Contains(s3) Then
+                                                                For Each ngWord As String In NGDescList
+                                                                    If desc2.Contains(ngWord) Then
                                                                         flg = True
                                                                         Exit For
                                                                     End If
@@ -187,8 +187,8 @@ Partial Public Class Form1
                                                 ' for YOUTUBE.
                                                 If Not NGDescList Is Nothing AndAlso Not desc Is Nothing Then
                                                     flg = False
-                                                    For Each s3 As String In NGDescList
-                                                        If desc.Contains(s3) Then
+                                                    For Each ngWord As String In NGDescList
+                                                        If desc.Contains(ngWord) Then
                                                             flg = True
                                                             Exit For
                                                         End If
