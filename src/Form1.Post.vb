@@ -415,13 +415,13 @@ REDO:
                     If ((Me.blogAddEntryUrl = "")) Then
                         If (Not IsNothing(Me.WebBrowser1.Url)) AndAlso (Me.WebBrowser1.Url.ToString().Equals("http://blog.hatena.ne.jp/")) Then
                             Dim doc As mshtml.HTMLDocument = Nothing
-                            Dim obj1 As mshtml.HTMLAnchorElement
-                            Dim objList As mshtml.IHTMLElementCollection = Nothing
+                            Dim anchor As mshtml.HTMLAnchorElement
+                            Dim anchorList As mshtml.IHTMLElementCollection = Nothing
                             doc = CType(Me.WebBrowser1.Document.DomDocument, mshtml.HTMLDocument)
-                            objList = doc.getElementsByTagName("a")
-                            For Each obj1 In objList
-                                If (obj1.innerText IsNot Nothing) AndAlso obj1.innerText.Contains("記事を書く") AndAlso obj1.href IsNot Nothing AndAlso obj1.href.EndsWith("/edit") Then
-                                    Me.blogAddEntryUrl = obj1.href
+                            anchorList = doc.getElementsByTagName("a")
+                            For Each anchor In anchorList
+                                If (anchor.innerText IsNot Nothing) AndAlso anchor.innerText.Contains("記事を書く") AndAlso anchor.href IsNot Nothing AndAlso anchor.href.EndsWith("/edit") Then
+                                    Me.blogAddEntryUrl = anchor.href
                                     Me.DoUrl(Me.blogAddEntryUrl)
                                     Exit For
                                 End If

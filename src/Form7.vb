@@ -26,9 +26,9 @@ Public Class Form7
 
             ' AcceptChanges runs on a copy, so pending edits are committed and deleted rows are
             ' dropped only there. The bound table's row states stay as they are.
-            Dim o As DataSet = RssDataSet.Copy
-            o.AcceptChanges()
-            o.WriteXml(FILE_NAME_RSS)
+            Dim dsClone As DataSet = RssDataSet.Copy
+            dsClone.AcceptChanges()
+            dsClone.WriteXml(FILE_NAME_RSS)
 
             ' This is reached only after WriteXml succeeds; if the write throws, the dialog stays
             ' open.
